@@ -54,7 +54,7 @@ Public Class Form1
             If arrKey(iLoopCnt).Trim.Length > 0 Then
 
                 '　キー情報を行のデータに仕分ける
-                arrRow = arrKey(iLoopCnt).Split("="c)
+                arrRow = arrKey(iLoopCnt).Split(New Char() {"="c}, 2)
 
                 ' 行を追加する。
                 Me.grdValue.Rows.Add()
