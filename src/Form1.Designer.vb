@@ -104,6 +104,7 @@ Partial Class Form1
         '
         'grdValue
         '
+        Me.grdValue.AllowUserToAddRows = False
         Me.grdValue.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)

@@ -60,8 +60,8 @@ Public Class Form1
                 Me.grdValue.Rows.Add()
 
                 '　グリッドにデータをセット
-                Me.grdValue.Rows(iLoopCnt).Cells(0).Value = arrRow(0)
-                Me.grdValue.Rows(iLoopCnt).Cells(1).Value = arrRow(1)
+                Me.grdValue.Rows(iDataCnt).Cells(0).Value = arrRow(0)
+                Me.grdValue.Rows(iDataCnt).Cells(1).Value = arrRow(1)
 
                 '- グリッドコントロール上のデータ数。
                 iDataCnt += 1
@@ -107,6 +107,9 @@ Public Class Form1
 
         '　コンボボックスのクリア
         Me.ddlSection.Items.Clear()
+
+        '　グリッドのクリア
+        Me.grdValue.Rows.Clear()
 
         ' An error while opening or reading the file leaves the section list empty instead of
         ' being reported.

@@ -42,6 +42,9 @@ Public Class Form1Tests
         Assert.Equal("ＩＮＩファイルエディター", m_frmMain.Text)
         Assert.Equal("", m_frmMain.txtIniFileName.Text)
 
+        '　ファイルを選ぶ前の登録は何もしない。
+        m_frmMain.cmdEntry.PerformClick()
+
         m_frmMain.cmdQuit.PerformClick()
         Assert.True(m_frmMain.IsDisposed)
     End Sub
@@ -80,6 +83,10 @@ Public Class Form1Tests
         m_frmMain.txtIniFileName.Text = Path.Combine(m_strDir, "tes")
 
         Assert.Equal(0, m_frmMain.ddlSection.Items.Count)
+
+        '　前のセクションの行は残らず、登録しても何も書かない。
+        m_frmMain.cmdEntry.PerformClick()
+        Assert.False(File.Exists(Path.Combine(m_strDir, "tes")))
     End Sub
 
     <Fact>
