@@ -20,7 +20,7 @@ Public Class Form1
         Me.OpenFileDialog1.FileName = "*.ini"
         If Me.OpenFileDialog1.ShowDialog = DialogResult.OK Then
             ' Setting the text raises TextChanged, which loads the sections.
-            Me.txtIniFileName.Text = Me.OpenFileDialog1.FileName.ToString
+            Me.txtIniFileName.Text = Me.OpenFileDialog1.FileName
             Me.txtIniFileName.Select()
         End If
     End Sub
