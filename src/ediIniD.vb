@@ -7,7 +7,7 @@ Namespace Global.edtIniD
         Private m_strFileName As String
 
         '　システム既定の文字コード。ＵＴＦ－８ならＢＯＭは書かない。
-        Private Shared ReadOnly m_objEncoding As System.Text.Encoding = If(System.Text.Encoding.Default.CodePage = 65001, New System.Text.UTF8Encoding(False), System.Text.Encoding.Default)
+        Private Shared ReadOnly m_objEncoding As System.Text.Encoding = If(System.Text.Encoding.Default.CodePage = System.Text.Encoding.UTF8.CodePage, New System.Text.UTF8Encoding(False), System.Text.Encoding.Default)
 
         Public Sub New(ByVal strFileName As String)
             '　ファイル名の保持（存在しないファイルでもよい）。
